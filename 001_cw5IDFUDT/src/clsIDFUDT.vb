@@ -287,9 +287,9 @@ Public Class clsIDFUDT
                                 ' millimetres. The header must come before any geometry, because
                                 ' Units is consulted at every conversion.
                                 If Values(1) = "THOU" Then
-                                    tmpIDFObj.Units = clsUDTDEF.IDFUnits.thou
+                                    tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuTHOU
                                 Else
-                                    tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm
+                                    tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM
                                 End If
                             End If
                         Case ".BOARD_OUTLINE", ".PANEL_OUTLINE"
@@ -300,25 +300,25 @@ Public Class clsIDFUDT
                                 Case 0
                                     tmpOutline = tmpIDFObj.AddOutline()
                                     If Temp = ".BOARD_OUTLINE" Then
-                                        tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.Board)
+                                        tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.otBOARD)
                                         tmpLoop = tmpOutline.AddOutlineLoop
                                         tmpLoop.Name = "BOARD"
                                     Else
-                                        tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.Panel)
+                                        tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.otPANEL)
                                         tmpLoop = tmpOutline.AddOutlineLoop
                                         tmpLoop.Name = "PANEL"
                                     End If
                                     If UBound(Values) > 0 Then
                                         Select Case Values(1)
                                             Case "MCAD"
-                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.MCAD) 'Owner
+                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.oMCAD) 'Owner
                                             Case "ECAD"
-                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.ECAD)  'Owner
+                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.oECAD)  'Owner
                                             Case Else 'Not given
-                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.Unknown)
+                                                tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.oUNOWNED)
                                         End Select
                                     Else
-                                        tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.ECAD)  'Owner
+                                        tmpOutline.SetCurrentOutlineOwner(clsIDFOutline.OutlineOwner.oECAD)  'Owner
                                     End If
                                 Case 1
                                     ' Height is the board thickness in millimetres. Placement
@@ -327,7 +327,7 @@ Public Class clsIDFUDT
                                     If HeightIn > 0.0# Then
                                         Height = HeightIn
                                     Else
-                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then
+                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then
                                             Height = StrToDbl(Values(0))
                                         Else
                                             Height = StrToDbl(Values(0)) * UnitsThou
@@ -337,7 +337,7 @@ Public Class clsIDFUDT
                                 Case 2
                                     ' The first point record only sets the start point. Each later
                                     ' point adds a segment from the previous point to itself.
-                                    If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then 'Metric
+                                    If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then 'Metric
                                         PrevX1 = StrToDbl(Values(1))
                                         PrevY1 = StrToDbl(Values(2))
                                     Else
@@ -354,7 +354,7 @@ Public Class clsIDFUDT
                                         tmpLoop = tmpOutline.AddOutlineLoop()
                                         tmpLoop.Name = "CUTOUT " & CStr(Values(0))
 
-                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then
+                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then
                                             PrevX1 = StrToDbl(Values(1))
                                             PrevY1 = StrToDbl(Values(2))
                                         Else
@@ -365,7 +365,7 @@ Public Class clsIDFUDT
                                         tmpLine = CType(tmpLoop.AddLineSegment(), clsLineSegment)
                                         tmpLine.x1 = PrevX1
                                         tmpLine.y1 = PrevY1
-                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then
+                                        If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then
                                             tmpLine.x2 = StrToDbl(Values(1))
                                             tmpLine.y2 = StrToDbl(Values(2))
                                         Else
@@ -427,7 +427,7 @@ Public Class clsIDFUDT
                                         ' other version expects x, y, height offset, rotation,
                                         ' side, status.
                                         If tmpIDFObj.VersionNo = "2.0" Then 'No component height
-                                            If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then 'Metric
+                                            If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then 'Metric
                                                 tmpComp.Xpos = StrToDbl(Values(0))
                                                 tmpComp.Ypos = StrToDbl(Values(1))
                                             Else
@@ -455,7 +455,7 @@ Public Class clsIDFUDT
                                                     tmpComp.Status = clsIDFComponentInstance.InstanceOwner.Unknown
                                             End Select
                                         Else
-                                            If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then 'Metric
+                                            If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then 'Metric
                                                 tmpComp.Xpos = StrToDbl(Values(0))
                                                 tmpComp.Ypos = StrToDbl(Values(1))
                                                 CompHgt = StrToDbl(Values(2))
@@ -499,12 +499,12 @@ Public Class clsIDFUDT
                                     Select Case Values(3)
                                         Case "PTH"
                                             tmpHole = tmpIDFObj.AddHole(True)
-                                            tmpHole.PlatingStyle = clsIDFHole.HoleCategory.PTH
+                                            tmpHole.PlatingStyle = clsIDFHole.HoleCategory.hcBOARDPLATED
                                         Case "NPTH"
                                             tmpHole = tmpIDFObj.AddHole(False)
-                                            tmpHole.PlatingStyle = clsIDFHole.HoleCategory.NPTH
+                                            tmpHole.PlatingStyle = clsIDFHole.HoleCategory.hcBOARDNONPLATED
                                     End Select
-                                    If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then 'Metric
+                                    If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then 'Metric
                                         tmpHole.Diameter = StrToDbl(Values(0))
                                         tmpHole.Xpos = StrToDbl(Values(1))
                                         tmpHole.Ypos = StrToDbl(Values(2))
@@ -526,14 +526,14 @@ Public Class clsIDFUDT
                                     If UBound(Values) > 5 Then
                                         Select Case UCase(Values(6))
                                             Case "MCAD" 'MCAD
-                                                tmpHole.Owner = clsIDFHole.HoleOwner.MCAD
+                                                tmpHole.Owner = clsIDFHole.HoleOwner.oMCAD
                                             Case "ECAD" 'ECAD
-                                                tmpHole.Owner = clsIDFHole.HoleOwner.ECAD
+                                                tmpHole.Owner = clsIDFHole.HoleOwner.oECAD
                                             Case Else 'Other Not provided
-                                                tmpHole.Owner = clsIDFHole.HoleOwner.Unknown
+                                                tmpHole.Owner = clsIDFHole.HoleOwner.oUNOWNED
                                         End Select
                                     Else
-                                        tmpHole.Owner = clsIDFHole.HoleOwner.Unknown
+                                        tmpHole.Owner = clsIDFHole.HoleOwner.oUNOWNED
                                     End If
                                 End If
                             End If
@@ -543,7 +543,7 @@ Public Class clsIDFUDT
                                 ' containing spaces must be quoted to arrive as the single field
                                 ' Values(4).
                                 tmpNote = tmpIDFObj.AddNote
-                                If tmpIDFObj.Units = clsUDTDEF.IDFUnits.mm Then 'Metric
+                                If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then 'Metric
                                     tmpNote.Xpos = StrToDbl(Values(0))
                                     tmpNote.Ypos = StrToDbl(Values(1))
                                     tmpNote.Height = StrToDbl(Values(2))
@@ -686,7 +686,6 @@ Err_:
                     Else
                         tmpShape.zHeight = compHgt * UnitsThou
                     End If
-                End If
 
                 PntCnt = PntCnt + 1
                 ' Reading stops at the next "|" marker or at the end of the array.
@@ -733,6 +732,7 @@ Err_:
                     PntCnt = PntCnt + 1
                 Loop
                 CompCount = CompCount + 1
+                End If
             End If
         Next
 
@@ -963,7 +963,7 @@ Err_:
                             If RecString <> "" Then
                                 Values = GetRecords(RecString, BreakNumber)
                                 Select Case UBound(Values)
-                                    Case 3
+                                    Case 3, 4
                                         NewRecord = True
                                     Case 2
                                         If Values(0) = "PROP" Then

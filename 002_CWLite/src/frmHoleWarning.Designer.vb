@@ -32,7 +32,7 @@ Partial Class frmHoleWarning
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = resLanguage.imWarning2
+        Me.PictureBox1.Image = Global.CWLite.My.Resources.resLanguage.imWarning2
         Me.PictureBox1.Location = New System.Drawing.Point(12, 10)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(43, 38)

@@ -1,6 +1,7 @@
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
 '''</summary>
+Namespace My.Resources
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
 Friend Class resLanguage
@@ -3416,3 +3417,4 @@ Friend Class resLanguage
         End Get
     End Property
 End Class
+End Namespace

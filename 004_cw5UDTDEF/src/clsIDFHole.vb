@@ -1,4 +1,4 @@
-Public Class clsIDFHole
+<Serializable()> Public Class clsIDFHole
     Enum HoleCategory
         hcBOARDPLATED = 1
         hcBOARDNONPLATED = 2

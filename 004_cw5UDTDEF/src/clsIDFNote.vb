@@ -1,4 +1,4 @@
-Public Class clsIDFNote
+<Serializable()> Public Class clsIDFNote
     Public Xpos As Double
     Public Ypos As Double
     Public Height As Double

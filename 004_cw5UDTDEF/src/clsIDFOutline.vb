@@ -1,4 +1,4 @@
-Public Class clsIDFOutline
+<Serializable()> Public Class clsIDFOutline
     Enum OutlineOwner
         oMCAD = 1
         oECAD = 2

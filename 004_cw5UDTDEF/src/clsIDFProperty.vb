@@ -1,0 +1,4 @@
+<Serializable()> Public Class clsIDFProperty
+    Public Name As String
+    Public Value As String
+End Class
