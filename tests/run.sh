@@ -4,4 +4,4 @@ set -eo pipefail
 cd "$(dirname "$0")/.."
 dotnet build CWLite.slnx
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-xvfb-run -a mono "$runner" tests/bin/Debug/net48/CWLite.Tests.dll -parallel none -noappdomain
+xvfb-run -a mono "$runner" tests/bin/Debug/net48/CWLite.Tests.dll -parallel none -noappdomain "$@"

@@ -62,7 +62,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetHWnd() As Integer
             If Window Is Nothing Then
                 Window = New System.Windows.Forms.NativeWindow
-                Window.CreateHandle(New System.Windows.Forms.CreateParams)
+                Window.CreateHandle(New System.Windows.Forms.CreateParams With {.Caption = "CAD host"})
             End If
             Return Window.Handle.ToInt32
         End Function
