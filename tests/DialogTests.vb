@@ -68,6 +68,7 @@ Public Class DialogTests
     <InlineData(2, 1, "62")>
     <InlineData(0, 2, "62")>
     <InlineData(0, 3, "0.062")>
+    <InlineData(0, 3, "0,062")>
     Public Sub PromptConvertsUnits(ByVal DefaultUnits As Byte, ByVal UnitsIndex As Integer, ByVal Typed As String)
         Dim Prompt As New frmPrompt
         Prompt.SetDefaultUnits(DefaultUnits)
@@ -86,10 +87,12 @@ Public Class DialogTests
         Dim Prompt As New frmPrompt
         Prompt.Show()
 
-        Prompt.txtBoardThickness.Text = ""
-        Prompt.cmdAccept.PerformClick()
-        Assert.True(Prompt.Visible)
-        Assert.Equal(0, Prompt.GetBoardThickness)
+        For Each Typed In {"", ".", "1.,6"}
+            Prompt.txtBoardThickness.Text = Typed
+            Prompt.cmdAccept.PerformClick()
+            Assert.True(Prompt.Visible)
+            Assert.Equal(0, Prompt.GetBoardThickness)
+        Next
 
         Assert.Equal({False, False, False, False}, "5.,\b".Replace("\b", ChrW(8)).Select(Function(k) KeyRejected(Prompt.txtBoardThickness, k)))
         Assert.Equal({True, True, True}, "a- ".Select(Function(k) KeyRejected(Prompt.txtBoardThickness, k)))

@@ -108,18 +108,19 @@ Public Class DrawTests
     <Fact>
     Public Sub DrawsLoopAsExtrudedSketch()
         Dim Doc = NewPart()
-        Dim Loops = {NewLoop(2.0, {0, 0, 2, 0, 0}, {0, 0, 2, 0, 90}, {0, 0, 2, 0, -90}, {5, 5, 6, 5, 360})}
+        Dim Loops = {NewLoop(2.0, {0, 0, 2, 0, 0}, {0, 0, 2, 0, 90}, {0, 0, 2, 0, -90}, {5, 5, 6, 5, 360}, {5, 5, 6, 5, -360})}
 
         Assert.True(Func.DrawLoop(Loops, 10, 20, True, 0, "U1", False, False, False))
 
         Dim Drawn = LastSketch(Doc)
         Assert.Equal("Plane1", Drawn.Plane)
-        Assert.Equal({"Line", "Arc", "Arc", "Circle"}, Drawn.Entities.Select(Function(e) e.Kind))
+        Assert.Equal({"Line", "Arc", "Arc", "Circle", "Circle"}, Drawn.Entities.Select(Function(e) e.Kind))
         AssertValues({0.01, 0.02, 0, 0.012, 0.02, 0}, Drawn.Entities(0))
         ' The centre of a 90 degree arc over the chord (0,0)-(2,0) is (1,1), or (1,-1) the other way.
         AssertValues({0.011, 0.021, 0, 0.01, 0.02, 0, 0.012, 0.02, 0, 1}, Drawn.Entities(1))
         AssertValues({0.011, 0.019, 0, 0.01, 0.02, 0, 0.012, 0.02, 0, -1}, Drawn.Entities(2))
         AssertValues({0.015, 0.025, 0, 0.016, 0.025, 0}, Drawn.Entities(3))
+        AssertValues({0.015, 0.025, 0, 0.016, 0.025, 0}, Drawn.Entities(4))
         Dim Extrusion = Doc.Features.Last
         Assert.Same(Drawn, Extrusion.Sketch)
         Assert.Equal({"Extrusion", "U1"}, {Extrusion.GetTypeName, Extrusion.Name})

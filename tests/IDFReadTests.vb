@@ -77,7 +77,7 @@ Public Class IDFReadTests
     End Sub
 
     <Fact>
-    Public Sub ReadsVersion2BoardInThouAsMillimetres()
+    Public Sub ReadsThouBoardsAsMillimetres()
         Dim Folder = NewFolder()
         Dim BoardFile = WriteFile(Folder, "thou.emn",
             ".HEADER", "PANEL_FILE 2.0 ""Old Exporter"" 1999/01/01.00:00:00 2", """"" THOU", ".END_HEADER",
@@ -120,6 +120,11 @@ Public Class IDFReadTests
         Board = Read(BoardFile, "", 2.0)
         Assert.Equal(2.0, Board.Outlines(0).OutlineLoops(0).zHeight)
         Assert.Equal(2.0, Board.ComponentInstances(0).Zpos)
+
+        ' Later versions give each placement a height offset, in thou too.
+        Board = Read(WriteFile(Folder, "thou3.emn", ".HEADER", "BOARD_FILE 3.0 E 2026/01/01 1", "B THOU", ".END_HEADER",
+            ".PLACEMENT", "SOT23 BC847 Q1", "500 250 100 90 BOTTOM MCAD", ".END_PLACEMENT"), "")
+        Assert.Equal(-2.54, Board.ComponentInstances(0).Zpos, 9)
     End Sub
 
     <Theory>
@@ -170,6 +175,16 @@ Public Class IDFReadTests
         Assert.Equal(7.62, Board.Components(0).ComponentLoops(0).LineSegments(0).x2, 9)
     End Sub
 
+    <Fact>
+    Public Sub ReadsLibraryCutOffBeforeItsEndMarker()
+        Dim LibraryFile = WriteFile(NewFolder(), "cut.emp", ".ELECTRICAL", "DIP8 NE555 MM 5", "0 0 0 0", "0 7 0 0")
+
+        Dim Reading = Task.Run(Function() Read(DataFile("board.emn"), LibraryFile))
+
+        Assert.True(Reading.Wait(10000))
+        Assert.Equal(1, Reading.Result.Components(0).ComponentLoops(0).nLineSegments)
+    End Sub
+
     <Theory>
     <InlineData("emn", "emp")>
     <InlineData("emn", "pro")>
@@ -177,6 +192,7 @@ Public Class IDFReadTests
     <InlineData("bdf", "ldf")>
     <InlineData("idb", "idl")>
     <InlineData("emn", "")>
+    <InlineData("EMN", "emp")>
     Public Sub FindsLibraryBesideBoard(ByVal BoardSuffix As String, ByVal LibrarySuffix As String)
         Dim Folder = NewFolder()
         Dim Expected As String = ""

@@ -1,7 +1,20 @@
+Imports System.Runtime.Serialization
+Imports System.Runtime.Serialization.Formatters.Binary
 Imports cw5IDFUDT
 Imports cw5UDTDEF
 
 Public Class ModelTests
+
+    ' A type from outside the board model, which notes when a file builds it.
+    <Serializable>
+    Public Class Foreign
+        Public Shared Built As Boolean
+
+        <OnDeserialized>
+        Private Sub Deserialized(ByVal Context As StreamingContext)
+            Built = True
+        End Sub
+    End Class
 
     Private Shared Function AddOutline(ByVal Model As clsUDTDEF, ByVal Type As clsIDFOutline.OutlineType, ByVal Loops As Integer, Optional ByVal Height As Double = 1.6) As clsIDFOutline
         Dim Outline = Model.AddOutline()
@@ -85,6 +98,9 @@ Public Class ModelTests
         Assert.Equal({0, 0, 0, 0, 0}, {Func.GetNoComponents, Func.GetNoCptInstances, Func.GetNoOutlines, Func.GetNoLoops(0), Func.GetNoComponentProperties(0)})
         Assert.Equal(0, Func.GetNoComponentsOfStatus2(0, ZeroHeight))
         Assert.Equal(0, ZeroHeight)
+        Dim Found As Boolean = True
+        Assert.Null(Func.cIDFObject.GetComponentByName("QFP44", Found))
+        Assert.False(Found)
     End Sub
 
     <Fact>
@@ -110,6 +126,18 @@ Public Class ModelTests
         Assert.Equal("3.3", Loaded.cIDFObject.Components(0).Properties(0).Value)
 
         Assert.False(Saved.UDTtoDisk(Path.Combine(FileName, "missing", "board.udt")))
+
+        ' A missing file, or one that holds anything but the board model, loads nothing.
+        Loaded.UDTFromDisk(Path.Combine(FileName, "missing.udt"), Success)
+        Assert.False(Success)
+        Dim ForeignFile = Path.Combine(Path.GetDirectoryName(FileName), "foreign.udt")
+        Using Stream As New FileStream(ForeignFile, FileMode.Create)
+            Call New BinaryFormatter().Serialize(Stream, New Foreign)
+        End Using
+        Loaded.UDTFromDisk(ForeignFile, Success)
+        Assert.False(Success)
+        Assert.False(Foreign.Built)
+        Assert.Equal("TESTBOARD", Loaded.cIDFObject.BoardName)
     End Sub
 
     <Fact>
@@ -122,10 +150,14 @@ Public Class ModelTests
         Func.RemoveComponentInstance(0)
         Assert.True(Func.RemoveComponentInstance(0))
         Assert.Null(Func.cIDFObject.ComponentInstances)
+        Func.cIDFObject.AddComponentInstance()
+        Assert.Equal({1, 1}, {Func.cIDFObject.nComponentInstances, Func.GetNoCptInstances})
 
         Assert.True(Func.RemoveComponent(0))
         Assert.Equal("C0603", Func.cIDFObject.Components.Single.PackageName)
         Assert.False(Func.RemoveComponent(1))
+        Func.cIDFObject.AddComponent().PackageName = "SOT23"
+        Assert.Equal({"C0603", "SOT23"}, Func.cIDFObject.Components.Select(Function(c) c.PackageName))
 
         Func = NewModel()
         Assert.True(Func.UpdateComponentInstanceStatusByID("feature-C1", 1))
@@ -150,6 +182,7 @@ Public Class ModelTests
         AddInstance(Model, "R0805", "R12")
         AddInstance(Model, "C0603", "C2")
         AddInstance(Model, "C0603", "")
+        AddInstance(Model, "SIP8", "RN4")
         Dim Types = {clsIDFOutline.OutlineType.otBOARD, clsIDFOutline.OutlineType.otPANEL, clsIDFOutline.OutlineType.otROUTE_OUTLINE,
                      clsIDFOutline.OutlineType.otROUTE_KEEPOUT, clsIDFOutline.OutlineType.otVIA_KEEPOUT, clsIDFOutline.OutlineType.otPLACE_KEEPOUT,
                      clsIDFOutline.OutlineType.otPLACE_REGION, clsIDFOutline.OutlineType.otOTHER_OUTLINE, clsIDFOutline.OutlineType.otPLACE_OUTLINE,

@@ -63,24 +63,24 @@ Public Class clsIDFUDT
         Select Case BrdSuffix
             Case ".emn"
                 ' Replace changes every ".emn" in the whole path, not only the extension.
-                DirSTR = Replace(FileNameIn, ".emn", ".emp", 1, -1) 'look for project file
+                DirSTR = Replace(FileNameIn, ".emn", ".emp", 1, -1, CompareMethod.Text) 'look for project file
                 If Dir(DirSTR) = "" Then
-                    DirSTR = Replace(FileNameIn, ".emn", ".pro", 1, -1) 'Otherwise return pro file
+                    DirSTR = Replace(FileNameIn, ".emn", ".pro", 1, -1, CompareMethod.Text) 'Otherwise return pro file
                 End If
             Case ".brd"
-                DirSTR = Replace(FileNameIn, ".brd", ".lib", 1, -1) 'look for lib file
+                DirSTR = Replace(FileNameIn, ".brd", ".lib", 1, -1, CompareMethod.Text) 'look for lib file
                 If Dir(DirSTR) = "" Then
-                    DirSTR = Replace(FileNameIn, ".brd", ".pro", 1, -1) 'Otherwise return pro file
+                    DirSTR = Replace(FileNameIn, ".brd", ".pro", 1, -1, CompareMethod.Text) 'Otherwise return pro file
                 End If
             Case ".bdf"
-                DirSTR = Replace(FileNameIn, ".bdf", ".ldf", 1, -1) 'look for lib file
+                DirSTR = Replace(FileNameIn, ".bdf", ".ldf", 1, -1, CompareMethod.Text) 'look for lib file
                 If Dir(DirSTR) = "" Then
-                    DirSTR = Replace(FileNameIn, ".bdf", ".pro", 1, -1) 'Otherwise return pro file
+                    DirSTR = Replace(FileNameIn, ".bdf", ".pro", 1, -1, CompareMethod.Text) 'Otherwise return pro file
                 End If
             Case ".idb"
-                DirSTR = Replace(FileNameIn, ".idb", ".idl", 1, -1) 'look for lib file
+                DirSTR = Replace(FileNameIn, ".idb", ".idl", 1, -1, CompareMethod.Text) 'look for lib file
                 If Dir(DirSTR) = "" Then
-                    DirSTR = Replace(FileNameIn, ".idb", ".pro", 1, -1) 'Otherwise return pro file
+                    DirSTR = Replace(FileNameIn, ".idb", ".pro", 1, -1, CompareMethod.Text) 'Otherwise return pro file
                 End If
         End Select
         If Dir(DirSTR) = "" Then
@@ -299,6 +299,7 @@ Public Class clsIDFUDT
                                 ' to ECAD.
                                 Case 0
                                     tmpOutline = tmpIDFObj.AddOutline()
+                                    OutlineNo = 0
                                     If Temp = ".BOARD_OUTLINE" Then
                                         tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.otBOARD)
                                         tmpLoop = tmpOutline.AddOutlineLoop
@@ -462,7 +463,7 @@ Public Class clsIDFUDT
                                             Else 'Thous
                                                 tmpComp.Xpos = StrToDbl(Values(0)) * UnitsThou
                                                 tmpComp.Ypos = StrToDbl(Values(1)) * UnitsThou
-                                                CompHgt = 0.0#
+                                                CompHgt = StrToDbl(Values(2)) * UnitsThou
                                             End If
                                             tmpComp.Rotation = StrToDbl(Values(3))
                                             If Values(4) = "TOP" Then
@@ -971,7 +972,7 @@ Err_:
                                         End If
                                     Case 0
                                         NewRecord = False
-                                        ArrayCount = ArrayCount - 2
+                                        ArrayCount = ArrayCount - 1
                                 End Select
                                 ReDim Preserve strArray(ArrayCount)
                                 If NewRecord Then
@@ -983,7 +984,7 @@ Err_:
                             ArrayCount = ArrayCount + 1
                             RecString = freader.ReadLine
                             LineCount = LineCount + 1
-                        Loop Until InStr(1, RecString, strENDELEC, CompareMethod.Text) <> 0 Or InStr(1, RecString, strENDMECH, CompareMethod.Text) <> 0
+                        Loop Until RecString Is Nothing Or InStr(1, RecString, strENDELEC, CompareMethod.Text) <> 0 Or InStr(1, RecString, strENDMECH, CompareMethod.Text) <> 0
                     End If
                     LineCount = LineCount + 1
                 Loop Until RecString Is Nothing

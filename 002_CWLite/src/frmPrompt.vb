@@ -100,20 +100,22 @@ FCOSWErr:
 
     Private Sub CmdAccept_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAccept.Click
 
-        ' An empty box leaves the dialog open and the value unchanged.
-        If txtBoardThickness.Text = "" Then Exit Sub
+        ' An empty box, or one that holds no number, leaves the dialog open and the value unchanged.
+        ' Either "." or "," is taken as the decimal separator, whatever the culture.
+        Dim Typed As Double
+        If Not Double.TryParse(Replace(txtBoardThickness.Text, ",", "."), Globalization.NumberStyles.AllowDecimalPoint, Globalization.CultureInfo.InvariantCulture, Typed) Then Exit Sub
 
         ' Converts to millimetres. THOU and MILS are both thousandths of an inch, so 62 THOU = 62
         ' × 0.0254 = 1.5748 mm, and 0.062 INCH = 0.062 × 25.4 = 1.5748 mm.
         Select Case cboBoardUnits.SelectedIndex
             Case 0
-                BoardThickness = CDbl(txtBoardThickness.Text)
+                BoardThickness = Typed
             Case 1
-                BoardThickness = CDbl(txtBoardThickness.Text) * 0.0254
+                BoardThickness = Typed * 0.0254
             Case 2
-                BoardThickness = CDbl(txtBoardThickness.Text) * 0.0254
+                BoardThickness = Typed * 0.0254
             Case 3
-                BoardThickness = CDbl(txtBoardThickness.Text) * 25.4
+                BoardThickness = Typed * 25.4
         End Select
 
         Me.Close()

@@ -219,7 +219,7 @@ L0:
 
                     If IncludeAngle = 0 Then
                         swPartDoc.CreateLineVB(x1, y1, 0, x2, y2, 0)
-                    ElseIf IncludeAngle = 360 Then
+                    ElseIf Abs(IncludeAngle) = 360 Then
                         swPartDoc.CreateCircle2(x1, y1, 0.0, x2, y2, 0.0)
                     Else
                         ' Negating x on the bottom mirrors the sketch, which reverses arc

@@ -127,6 +127,9 @@
     End Function
     Public Function GetComponentByName(PackageNameIn As String, ByRef Found As Boolean) As clsIDFComponent
 
+        Found = False
+        If Components Is Nothing Then Exit Function
+
         For I = 0 To UBound(Me.Components)
             If Components(I).PackageName IsNot Nothing Then
                 If Components(I).PackageName.ToUpper = PackageNameIn.ToUpper Then

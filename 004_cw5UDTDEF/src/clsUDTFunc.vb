@@ -12,11 +12,11 @@ Public Class clsUDTFunc
             Kill(FileNameIn)
         End If
 
-        Dim cStream As New System.IO.FileStream(FileNameIn, IO.FileMode.Create)
+        Using cStream As New System.IO.FileStream(FileNameIn, IO.FileMode.Create)
 
-        cFormatter.Serialize(cStream, cIDFObject)
+            cFormatter.Serialize(cStream, cIDFObject)
 
-        cStream.Close()
+        End Using
 
         UDTtoDisk = True
 
@@ -34,16 +34,16 @@ Err_Exit:
 
         If Dir(FileNameIn) <> "" Then
 
-            Dim cStream = New System.IO.FileStream(FileNameIn, IO.FileMode.Open)
-            Dim cFormatter As New BinaryFormatter
+            Using cStream = New System.IO.FileStream(FileNameIn, IO.FileMode.Open)
+                Dim cFormatter As New BinaryFormatter With {.Binder = New clsUDTBinder}
 
-            cIDFObject = cFormatter.Deserialize(cStream)
+                cIDFObject = cFormatter.Deserialize(cStream)
 
-            cStream.close()
+            End Using
+
+            Success = True
 
         End If
-
-        Success = True
 
         Exit Sub
 
@@ -71,6 +71,7 @@ Err_Exit:
             Else
                 cIDFObject.ComponentInstances = Nothing
             End If
+            cIDFObject.nComponentInstances -= 1
 
             Return True
 
@@ -96,6 +97,7 @@ Err_Exit:
             Next I
 
             ReDim Preserve cIDFObject.Components(nNoInstances - 2)
+            cIDFObject.nComponents -= 1
 
             Return True
 
@@ -416,7 +418,7 @@ Err_Exit:
             RefDes = UCase(cIDFObject.ComponentInstances(I).RefDes)
             If RefDes = "" Then GoTo NextI
             If Left(RefDes, 1) = SeedVal Then
-                AddNo = Mid(RefDes, 2)
+                AddNo = Val(Mid(RefDes, 2))
                 If AddNo > MaxNo Then MaxNo = AddNo
             End If
 NextI:
@@ -502,7 +504,7 @@ Err_Exit:
         End If
 
         cIDFObject.SourceSystem = "CircuitWorks 8 Export"
-        cIDFObject.CreationDate = Format(Now, "yyyy/MM/dd") & "." & Format(Now, "hh:mm:ss")
+        cIDFObject.CreationDate = Format(Now, "yyyy/MM/dd") & "." & Format(Now, "HH:mm:ss")
 
         If cIDFObject.BoardFileVersion = 0 Then cIDFObject.BoardFileVersion = 1
         If cIDFObject.BoardName = "" Then
@@ -549,4 +551,20 @@ Err_Exit:
         Return False
 
     End Function
+    ''' <summary>
+    ''' Lets UDTFromDisk build only the board model's own classes, so a file cannot make it
+    ''' construct any other type.
+    ''' </summary>
+    Private Class clsUDTBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim ModelAssembly = GetType(clsUDTDEF).Assembly
+            If New System.Reflection.AssemblyName(assemblyName).Name = ModelAssembly.GetName.Name Then
+                Dim ModelType = ModelAssembly.GetType(typeName)
+                If ModelType IsNot Nothing Then Return ModelType
+            End If
+            Throw New System.Runtime.Serialization.SerializationException("Not a board model type: " & typeName)
+        End Function
+    End Class
 End Class
