@@ -145,10 +145,10 @@ L0:
     Public Function DrawLoop(ByRef LoopsIn() As cw5UDTDEF.clsCADLoop, ByVal XOffset As Double, ByVal YOffset As Double, ByVal OnTop As Boolean, ByVal RotateAngle As Double, ByVal FeatureName As String, ByVal ReverseExtrudeDirn As Boolean, ByVal ReverseRotationDirn As Boolean, ByVal OveridePlane As Boolean) As Boolean
         On Error GoTo L0
 
-        Dim i As Double
-        Dim j As Double
+        Dim i As Integer
+        Dim j As Integer
 
-        Dim Loop_Renamed As cw5UDTDEF.clsCADLoop
+        Dim CurrentLoop As cw5UDTDEF.clsCADLoop
 
         Dim x1 As Double
         Dim y1 As Double
@@ -157,10 +157,10 @@ L0:
 
         Dim IncludeAngle As Double
 
-        Dim ArcEndX As Double
-        Dim ArcEndY As Double
+        Dim ArcCentreX As Double
+        Dim ArcCentreY As Double
 
-        Dim FeatureCount As Long
+        Dim FeatureColour As Long
         Dim PlaneID As Long
 
         Dim DoneOne As Boolean
@@ -194,28 +194,28 @@ L0:
 
         For i = 0 To UBound(LoopsIn, 1)
 
-            If LoopsIn(i).FilterStatus = 0 Then     'ie not filtered out
+            If LoopsIn(i).FilterStatus = cw5UDTDEF.clsCADLoop.LoopStatus.hsFILTEREDIN Then
 
                 If RotateAngle <> 0 Then
-                    Loop_Renamed = RotateLoop(LoopsIn(i), RotateAngle, OnTop, ReverseRotationDirn)
+                    CurrentLoop = RotateLoop(LoopsIn(i), RotateAngle, OnTop, ReverseRotationDirn)
                 Else
-                    Loop_Renamed = LoopsIn(i)
+                    CurrentLoop = LoopsIn(i)
                 End If
 
-                For j = 0 To UBound(Loop_Renamed.LineSegments, 1)
+                For j = 0 To UBound(CurrentLoop.LineSegments, 1)
                     If OnTop = True Then
                         ' The API takes metres, so 12.5 plus an offset of 100 becomes 0.1125.
                         ' Bottom x is negated before the offset is added.
-                        x1 = (Loop_Renamed.LineSegments(j).x1 + XOffset) / 1000
-                        x2 = (Loop_Renamed.LineSegments(j).x2 + XOffset) / 1000
+                        x1 = (CurrentLoop.LineSegments(j).x1 + XOffset) / 1000
+                        x2 = (CurrentLoop.LineSegments(j).x2 + XOffset) / 1000
                     Else
-                        x1 = (-Loop_Renamed.LineSegments(j).x1 + XOffset) / 1000
-                        x2 = (-Loop_Renamed.LineSegments(j).x2 + XOffset) / 1000
+                        x1 = (-CurrentLoop.LineSegments(j).x1 + XOffset) / 1000
+                        x2 = (-CurrentLoop.LineSegments(j).x2 + XOffset) / 1000
                     End If
 
-                    y1 = (Loop_Renamed.LineSegments(j).y1 + YOffset) / 1000
-                    y2 = (Loop_Renamed.LineSegments(j).y2 + YOffset) / 1000
-                    IncludeAngle = Loop_Renamed.LineSegments(j).IncludeAngle
+                    y1 = (CurrentLoop.LineSegments(j).y1 + YOffset) / 1000
+                    y2 = (CurrentLoop.LineSegments(j).y2 + YOffset) / 1000
+                    IncludeAngle = CurrentLoop.LineSegments(j).IncludeAngle
 
                     If IncludeAngle = 0 Then
                         swPartDoc.CreateLineVB(x1, y1, 0, x2, y2, 0)
@@ -227,19 +227,19 @@ L0:
                         ' sign of IncludeAngle.
                         If OnTop = True Then
                             If IncludeAngle < 0 Then
-                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), -1, ArcEndX, ArcEndY)
-                                swPartDoc.CreateArc2(ArcEndX, ArcEndY, 0.0, x1, y1, 0.0, x2, y2, 0.0, -1)
+                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), -1, ArcCentreX, ArcCentreY)
+                                swPartDoc.CreateArc2(ArcCentreX, ArcCentreY, 0.0, x1, y1, 0.0, x2, y2, 0.0, -1)
                             Else
-                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), 1, ArcEndX, ArcEndY)
-                                swPartDoc.CreateArc2(ArcEndX, ArcEndY, 0.0, x1, y1, 0.0, x2, y2, 0.0, 1)
+                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), 1, ArcCentreX, ArcCentreY)
+                                swPartDoc.CreateArc2(ArcCentreX, ArcCentreY, 0.0, x1, y1, 0.0, x2, y2, 0.0, 1)
                             End If
                         Else
                             If IncludeAngle < 0 Then
-                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), 1, ArcEndX, ArcEndY)
-                                swPartDoc.CreateArc2(ArcEndX, ArcEndY, 0.0, x1, y1, 0.0, x2, y2, 0.0, 1)
+                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), 1, ArcCentreX, ArcCentreY)
+                                swPartDoc.CreateArc2(ArcCentreX, ArcCentreY, 0.0, x1, y1, 0.0, x2, y2, 0.0, 1)
                             Else
-                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), -1, ArcEndX, ArcEndY)
-                                swPartDoc.CreateArc2(ArcEndX, ArcEndY, 0.0, x1, y1, 0.0, x2, y2, 0.0, -1)
+                                ArcCentre(x1, y1, x2, y2, Abs(IncludeAngle), -1, ArcCentreX, ArcCentreY)
+                                swPartDoc.CreateArc2(ArcCentreX, ArcCentreY, 0.0, x1, y1, 0.0, x2, y2, 0.0, -1)
                             End If
                         End If
                     End If
@@ -262,8 +262,8 @@ L0:
                     'Set the name and parameters of the default feature first
                     props = swPartDoc.MaterialPropertyValues
                     ' Indexes 3-8 pass the document's current material values back. The colour
-                    ' argument is 0 here because FeatureCount is never set on this path.
-                    swPartDoc.SelectedFeatureProperties(FeatureCount, props(3), props(4), props(5), props(6), props(7), props(8), 0, 0, FeatureName & " [0]")
+                    ' argument is 0 here because FeatureColour is never set on this path.
+                    swPartDoc.SelectedFeatureProperties(FeatureColour, props(3), props(4), props(5), props(6), props(7), props(8), 0, 0, FeatureName & " [0]")
                 End If
 
             Else
@@ -289,12 +289,12 @@ L0:
                 If Feature Is Nothing Then
                     swPartDoc.InsertSketch2(True)
                 Else
-                    FeatureCount = SetComponentColour(FeatureName)
+                    FeatureColour = GetComponentColour(FeatureName)
                 End If
 
                 If FeatureName <> "" Then
                     props = swPartDoc.MaterialPropertyValues
-                    swPartDoc.SelectedFeatureProperties(FeatureCount, props(3), props(4), props(5), props(6), props(7), props(8), 0, 0, FeatureName)
+                    swPartDoc.SelectedFeatureProperties(FeatureColour, props(3), props(4), props(5), props(6), props(7), props(8), 0, 0, FeatureName)
                 End If
 
             End If
@@ -308,17 +308,17 @@ L0:
 
         End If
 
-        Loop_Renamed = Nothing
+        CurrentLoop = Nothing
         Exit Function
 L0:
-        Loop_Renamed = Nothing
+        CurrentLoop = Nothing
         DrawLoop = False
     End Function
 
     Public Function DrawHoles(ByRef HolesIn() As cw5UDTDEF.clsIDFHole, ByVal FeatureName As String, ByVal IncludeType As cw5UDTDEF.clsIDFHole.HoleCategory) As Boolean
         On Error GoTo L0
 
-        Dim i As Double
+        Dim i As Integer
         Dim XPos As Double
         Dim YPos As Double
         Dim BigR As Double
@@ -333,7 +333,7 @@ L0:
 
         For i = 0 To UBound(HolesIn, 1)
 
-            If HolesIn(i).FilterStatus = 0 Then     'ie not filtered out
+            If HolesIn(i).FilterStatus = cw5UDTDEF.clsIDFHole.HoleStatus.hsFILTEREDIN Then
                 If HolesIn(i).PlatingStyle = IncludeType Then
 
                     XPos = (HolesIn(i).Xpos) / 1000
@@ -512,7 +512,7 @@ L0:
     End Function
 
     Private Function RotateLoop(ByRef LoopIn As cw5UDTDEF.clsCADLoop, ByVal RotationAngle As Double, ByVal OnTop As Boolean, ByVal ReverseRotation As Boolean) As cw5UDTDEF.clsCADLoop
-        Dim ReturnLine As New cw5UDTDEF.clsCADLoop
+        Dim ReturnLoop As New cw5UDTDEF.clsCADLoop
         Dim i As Integer
         Dim a1 As Double
         Dim b1 As Double
@@ -544,7 +544,7 @@ L0:
 
             Dim NewSeg As cw5UDTDEF.clsLineSegment
 
-            NewSeg = ReturnLine.AddLineSegment
+            NewSeg = ReturnLoop.AddLineSegment
 
             NewSeg.x1 = a2
             NewSeg.y1 = b2
@@ -562,8 +562,8 @@ L0:
 
         Next i
 
-        ReturnLine.zHeight = LoopIn.zHeight
-        RotateLoop = ReturnLine
+        ReturnLoop.zHeight = LoopIn.zHeight
+        RotateLoop = ReturnLoop
     End Function
 
     ''' <summary>
@@ -627,7 +627,7 @@ L0:
 
     End Function
 
-    Private Function SetComponentColour(ByVal cName As String) As Long
+    Private Function GetComponentColour(ByVal cName As String) As Long
         On Error GoTo L0
 
         Dim sFirstChar As String
@@ -644,12 +644,12 @@ L0:
             iDecodedChar = Asc(sFirstChar) - 22
         End If
 
-        SetComponentColour = ComponentColours(iDecodedChar)
+        GetComponentColour = ComponentColours(iDecodedChar)
 
         Exit Function
 
 L0:
         ' Same value as entry 0, so an unmatched name gets the colour of an "A" name.
-        SetComponentColour = 8421631
+        GetComponentColour = 8421631
     End Function
 End Class
