@@ -50,7 +50,7 @@ Public Class clsIDFUDT
     Public Function FindLibraryFile(ByVal FileNameIn As String) As String
         '======================================
 
-        Dim DirSTR As String, DBName As String
+        Dim DirSTR As String
         Dim BrdPos As Integer
         Dim BrdSuffix As String
 
@@ -110,7 +110,7 @@ Public Class clsIDFUDT
 
         On Error GoTo Err_
         Dim PrevX1 As Double, PrevY1 As Double
-        Dim OutlineNo As Long
+        Dim LoopLabel As Long
 
         Dim tmpIDFObj As New clsUDTDEF
 
@@ -121,21 +121,19 @@ Public Class clsIDFUDT
         Dim tmpHole As clsIDFHole = Nothing
         Dim tmpNote As clsIDFNote
 
-        Dim Temp As String = "", Values() As String = Nothing
+        Dim Section As String = "", Values() As String = Nothing
         Dim Focus As Integer
         Dim Counter As Integer
 
-        Dim RetVal As Integer
         Dim Height As Double, CompHgt As Double
-        Dim tempInc As Double
         Dim LibArr() As String = Nothing
         Dim LibErrorLine As Long
 
-        Dim tempString As String = ""
+        Dim LibErrorStr As String = ""
 
         CompCount = 0
         Counter = 1
-        OutlineNo = 0
+        LoopLabel = 0
 
         ErrorCode = 0
         ' DecDel must be set before the library is parsed, because GetComponentOutlines converts
@@ -148,10 +146,10 @@ Public Class clsIDFUDT
                 ErrorCode = ErrorReturnCodes.wrcNOLIBRARYFILE
             Else
                 'Get list of footprints from library file
-                RetVal = GetLibraryFootPrints(LibNameIn, LibArr, LibErrorLine, tempString)
+                GetLibraryFootPrints(LibNameIn, LibArr, LibErrorLine, LibErrorStr)
                 If LibErrorLine > 0 Then
                     ErrorLine = LibErrorLine
-                    ErrorStr = tempString
+                    ErrorStr = LibErrorStr
                     ErrorCode = ErrorReturnCodes.ercBADLIBRARYLINE
                     Return Nothing
                 End If
@@ -196,43 +194,43 @@ Public Class clsIDFUDT
                     'Step 2
                     Select Case Values(0).ToUpper
                         Case ".HEADER"
-                            Temp = ".HEADER"
+                            Section = ".HEADER"
                             Focus = 0
                         Case ".END_HEADER"
-                            Temp = ""
+                            Section = ""
                             Focus = 0
                         Case ".BOARD_OUTLINE"
-                            Temp = ".BOARD_OUTLINE"
+                            Section = ".BOARD_OUTLINE"
                             Focus = 0
                         Case ".END_BOARD_OUTLINE"
-                            ' The outline end markers keep Temp set so that step 3 can check the
-                            ' outline. The other end markers clear Temp, so records outside any
+                            ' The outline end markers keep Section set so that step 3 can check the
+                            ' outline. The other end markers clear Section, so records outside any
                             ' section are ignored.
-                            Temp = ".END_BOARD_OUTLINE"
+                            Section = ".END_BOARD_OUTLINE"
                             Focus = 0
                         Case ".PANEL_OUTLINE"
-                            Temp = ".PANEL_OUTLINE"
+                            Section = ".PANEL_OUTLINE"
                             Focus = 0
                         Case ".END_PANEL_OUTLINE"
-                            Temp = ".END_PANEL_OUTLINE"
+                            Section = ".END_PANEL_OUTLINE"
                             Focus = 0
                         Case ".DRILLED_HOLES"
-                            Temp = ".DRILLED_HOLES"
+                            Section = ".DRILLED_HOLES"
                             Focus = 0
                         Case ".END_DRILLED_HOLES"
-                            Temp = ""
+                            Section = ""
                             Focus = 0
                         Case ".PLACEMENT"
-                            Temp = ".PLACEMENT"
+                            Section = ".PLACEMENT"
                             Focus = 0
                         Case ".END_PLACEMENT"
-                            Temp = ""
+                            Section = ""
                             Focus = 0
                         Case ".NOTES"
-                            Temp = ".NOTES"
+                            Section = ".NOTES"
                             Focus = 0
                         Case ".END_NOTES"
-                            Temp = ""
+                            Section = ""
                             Focus = 0
                         Case Else
                             ' Focus is the data record's position within the current section.
@@ -241,7 +239,7 @@ Public Class clsIDFUDT
                     End Select
 
                     'Step 3
-                    Select Case Temp
+                    Select Case Section
                         Case ".HEADER"
                             If Focus = 1 Then
                                 ' Header fields are file type, version, source system, date and
@@ -253,13 +251,13 @@ Public Class clsIDFUDT
                                     tmpIDFObj.VersionNo = Values(1)
                                     tmpIDFObj.SourceSystem = Values(2)
                                     tmpIDFObj.CreationDate = Values(3)
-                                    tmpIDFObj.BoardFileVersion = CShort(CInt(Values(4)))
+                                    tmpIDFObj.BoardFileVersion = CShort(Values(4))
                                 ElseIf UBound(Values) = 5 Then 'This is normal
                                     tmpIDFObj.FileType = UCase(Values(0))
                                     tmpIDFObj.VersionNo = Values(1)
                                     tmpIDFObj.SourceSystem = Values(2)
                                     tmpIDFObj.CreationDate = Values(3)
-                                    tmpIDFObj.BoardFileVersion = CShort(CInt(Values(5)))
+                                    tmpIDFObj.BoardFileVersion = CShort(Values(5))
                                 ElseIf UBound(Values) = 3 Then 'This is returned by Pads-PowerPCB
                                     tmpIDFObj.FileType = UCase(Values(0))
                                     tmpIDFObj.VersionNo = Values(1)
@@ -271,7 +269,7 @@ Public Class clsIDFUDT
                                     tmpIDFObj.VersionNo = Values(1)
                                     tmpIDFObj.SourceSystem = "Unknown" 'Not available
                                     tmpIDFObj.CreationDate = Values(2)
-                                    tmpIDFObj.BoardFileVersion = CShort(CInt(Values(3)))
+                                    tmpIDFObj.BoardFileVersion = CShort(Values(3))
                                 End If
                             End If
                             If Focus = 2 Then
@@ -299,8 +297,8 @@ Public Class clsIDFUDT
                                 ' to ECAD.
                                 Case 0
                                     tmpOutline = tmpIDFObj.AddOutline()
-                                    OutlineNo = 0
-                                    If Temp = ".BOARD_OUTLINE" Then
+                                    LoopLabel = 0
+                                    If Section = ".BOARD_OUTLINE" Then
                                         tmpOutline.SetCurrentOutlineType(clsIDFOutline.OutlineType.otBOARD)
                                         tmpLoop = tmpOutline.AddOutlineLoop
                                         tmpLoop.Name = "BOARD"
@@ -345,15 +343,14 @@ Public Class clsIDFUDT
                                         PrevX1 = StrToDbl(Values(1)) * UnitsThou
                                         PrevY1 = StrToDbl(Values(2)) * UnitsThou
                                     End If
-                                    tempInc = 0.0#
                                 Case Is > 2
                                     ' A change of loop label in Values(0) starts a new cutout
                                     ' loop. That record supplies only the new start point and adds
                                     ' no segment. A non-numeric label raises an exception and
                                     ' takes the error path.
-                                    If OutlineNo <> CDbl(Values(0)) Then
+                                    If LoopLabel <> CDbl(Values(0)) Then
                                         tmpLoop = tmpOutline.AddOutlineLoop()
-                                        tmpLoop.Name = "CUTOUT " & CStr(Values(0))
+                                        tmpLoop.Name = "CUTOUT " & Values(0)
 
                                         If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then
                                             PrevX1 = StrToDbl(Values(1))
@@ -363,7 +360,7 @@ Public Class clsIDFUDT
                                             PrevY1 = StrToDbl(Values(2)) * UnitsThou
                                         End If
                                     Else
-                                        tmpLine = CType(tmpLoop.AddLineSegment(), clsLineSegment)
+                                        tmpLine = tmpLoop.AddLineSegment()
                                         tmpLine.x1 = PrevX1
                                         tmpLine.y1 = PrevY1
                                         If tmpIDFObj.Units = clsUDTDEF.IDFUnits.iuMM Then
@@ -375,12 +372,11 @@ Public Class clsIDFUDT
                                         End If
                                         ' The include angle is stored as read and is not scaled by
                                         ' units.
-                                        tempInc = StrToDbl(Values(3))
-                                        tmpLine.IncludeAngle = tempInc
+                                        tmpLine.IncludeAngle = StrToDbl(Values(3))
                                         PrevX1 = tmpLine.x2
                                         PrevY1 = tmpLine.y2
                                     End If
-                                    OutlineNo = CLng(Values(0))
+                                    LoopLabel = CLng(Values(0))
                             End Select
                         Case ".END_BOARD_OUTLINE", ".END_PANEL_OUTLINE"
                             If Focus = 0 Then
@@ -404,7 +400,7 @@ Public Class clsIDFUDT
                                         ' point.
                                         Select Case UBound(Values)
                                             Case 0
-                                                ErrorLine = CLng(Counter)
+                                                ErrorLine = Counter
                                                 ErrorStr = Values(0)
                                                 ErrorCode = ErrorReturnCodes.ercBADBOARDLINE
                                                 freader.Close()
@@ -515,7 +511,7 @@ Public Class clsIDFUDT
                                         tmpHole.Ypos = StrToDbl(Values(2)) * UnitsThou
                                     End If
                                     If UBound(Values) > 3 Then
-                                        tmpHole.AssociatedPart = CStr(Values(4))
+                                        tmpHole.AssociatedPart = Values(4)
                                     Else
                                         tmpHole.AssociatedPart = "BOARD"
                                     End If
@@ -586,7 +582,7 @@ Err_:
         'Record format error
         ErrorCode = ErrorReturnCodes.ercBADBOARDFORMAT
         ' This is the number of parsed records, not the physical line number.
-        ErrorLine = CLng(Counter)
+        ErrorLine = Counter
         Counter = 1
 
         tmpNote = Nothing
@@ -624,7 +620,6 @@ Err_:
         '======================================
 
         On Error GoTo Err_
-        Dim i As Integer
         Dim StartLenX As Double
         Dim StartLenY As Double
         Dim PntCnt As Integer
@@ -634,8 +629,8 @@ Err_:
         Dim tmpComp As cw5UDTDEF.clsIDFComponent = Nothing
         Dim tmpShape As cw5UDTDEF.clsCADLoop = Nothing
         Dim tmpLine As cw5UDTDEF.clsLineSegment
-        Dim Temp() As String = Nothing
-        Dim j As Integer, k As Integer
+        Dim Values() As String = Nothing
+        Dim j As Integer
         Dim UnitSTR As String = ""
         Dim ReturnCode As Byte
 
@@ -647,8 +642,8 @@ Err_:
             ' library lines are skipped.
             If L_Array(j) <> "" Then
                 'Get first record of component shape
-                Temp = GetRecords(L_Array(j), ReturnCode)
-                If Left(Temp(0), 1) = "|" Then
+                Values = GetRecords(L_Array(j), ReturnCode)
+                If Left(Values(0), 1) = "|" Then
                     PntCnt = 1
                     LineFoc = True
                     NewShape = True
@@ -657,27 +652,27 @@ Err_:
                     tmpShape = tmpComp.AddComponentLoop
                     ' The slot after the marker is the name line. A marker in the last slot
                     ' indexes past the array and takes the error path.
-                    Temp = GetRecords(L_Array(j + PntCnt), ReturnCode)
-                    If UBound(Temp) = 3 Then
-                        tmpComp.PackageName = Temp(0)
-                        tmpComp.PartNumber = Temp(1)
-                        UnitSTR = Temp(2)
-                        compHgt = StrToDbl(Temp(3))
+                    Values = GetRecords(L_Array(j + PntCnt), ReturnCode)
+                    If UBound(Values) = 3 Then
+                        tmpComp.PackageName = Values(0)
+                        tmpComp.PartNumber = Values(1)
+                        UnitSTR = Values(2)
+                        compHgt = StrToDbl(Values(3))
                         If UnitSTR = "MM" Then
                             tmpShape.zHeight = compHgt
                         Else
                             tmpShape.zHeight = compHgt * UnitsThou
                         End If
-                    ElseIf UBound(Temp) = 4 Then
-                        tmpComp.PackageName = Temp(0)
+                    ElseIf UBound(Values) = 4 Then
+                        tmpComp.PackageName = Values(0)
                         ' An unquoted part number containing a space splits into two fields. It is
                         ' rejoined here with a single space.
-                        tmpComp.PartNumber = Temp(1) & " " & Temp(2)
-                        UnitSTR = Temp(3)
-                        compHgt = StrToDbl(Temp(4))
-                    ElseIf UBound(Temp) = 1 Then
-                        tmpComp.PackageName = Temp(0)
-                        tmpComp.PartNumber = Temp(1)
+                        tmpComp.PartNumber = Values(1) & " " & Values(2)
+                        UnitSTR = Values(3)
+                        compHgt = StrToDbl(Values(4))
+                    ElseIf UBound(Values) = 1 Then
+                        tmpComp.PackageName = Values(0)
+                        tmpComp.PartNumber = Values(1)
                         compHgt = 0#
                     End If
                     ' Units must be exactly "MM" for millimetres; anything else is treated as
@@ -690,39 +685,39 @@ Err_:
 
                 PntCnt = PntCnt + 1
                 ' Reading stops at the next "|" marker or at the end of the array.
-                Do Until j + PntCnt > UBound(L_Array) Or Left(Temp(0), 1) = "|"
+                Do Until j + PntCnt > UBound(L_Array) Or Left(Values(0), 1) = "|"
                     If L_Array(j + PntCnt) <> "" Then
-                        Temp = GetRecords(L_Array(j + PntCnt), ReturnCode)
-                        If UBound(Temp) > 1 Then
+                        Values = GetRecords(L_Array(j + PntCnt), ReturnCode)
+                        If UBound(Values) > 1 Then
                             'Parse component details
-                            If Temp(0) = "PROP" Then
+                            If Values(0) = "PROP" Then
                                 Dim tmpProp As cw5UDTDEF.clsIDFProperty
                                 tmpProp = tmpComp.AddProperty()
-                                tmpProp.Name = Temp(1)
-                                tmpProp.Value = Temp(2)
-                            ElseIf UBound(Temp) = 3 Then
+                                tmpProp.Name = Values(1)
+                                tmpProp.Value = Values(2)
+                            ElseIf UBound(Values) = 3 Then
                                 If NewShape Then
                                     If UnitSTR = "MM" Then 'Metric
-                                        StartLenX = StrToDbl(Temp(1))
-                                        StartLenY = StrToDbl(Temp(2))
+                                        StartLenX = StrToDbl(Values(1))
+                                        StartLenY = StrToDbl(Values(2))
                                     Else
-                                        StartLenX = StrToDbl(Temp(1)) * UnitsThou
-                                        StartLenY = StrToDbl(Temp(2)) * UnitsThou
+                                        StartLenX = StrToDbl(Values(1)) * UnitsThou
+                                        StartLenY = StrToDbl(Values(2)) * UnitsThou
                                     End If
                                     NewShape = False
                                 Else
-                                    tmpLine = CType(tmpShape.AddLineSegment, cw5UDTDEF.clsLineSegment)
+                                    tmpLine = tmpShape.AddLineSegment
                                     With tmpLine
                                         tmpLine.x1 = StartLenX
                                         tmpLine.y1 = StartLenY
                                         If UnitSTR = "MM" Then 'Metric
-                                            tmpLine.x2 = StrToDbl(Temp(1))
-                                            tmpLine.y2 = StrToDbl(Temp(2))
+                                            tmpLine.x2 = StrToDbl(Values(1))
+                                            tmpLine.y2 = StrToDbl(Values(2))
                                         Else
-                                            tmpLine.x2 = StrToDbl(Temp(1)) * UnitsThou
-                                            tmpLine.y2 = StrToDbl(Temp(2)) * UnitsThou
+                                            tmpLine.x2 = StrToDbl(Values(1)) * UnitsThou
+                                            tmpLine.y2 = StrToDbl(Values(2)) * UnitsThou
                                         End If
-                                        tmpLine.IncludeAngle = StrToDbl(Temp(3))
+                                        tmpLine.IncludeAngle = StrToDbl(Values(3))
                                         StartLenX = tmpLine.x2
                                         StartLenY = tmpLine.y2
                                     End With
@@ -819,7 +814,6 @@ Err_:
         Dim StrArray() As String = Nothing
         Try
             ReturnCode = 0
-            Dim Cursor As Integer
             Dim TempStr As String
             Dim NewRet As Boolean = True 'Flag
             Dim ThisArrayCursor As Integer
@@ -906,19 +900,16 @@ Err_:
         '======================================
         'Collects the records of each .ELECTRICAL and .MECHANICAL section.
         'Returns the number of sections found.
-        Dim strLineIN As String
         Dim strELEC As String, strENDELEC As String, strMECH As String, strENDMECH As String
-        Dim ElecFlag As Boolean
+        Dim SectionFound As Boolean
         Dim ArrayCount As Integer
-        Dim BlankCount As Integer
-        Dim RetVal As Integer
-        Dim instring() As String
+        Dim SectionNo As Integer
         Dim ELMech As String
         Dim LineCount As Long
 
         ArrayCount = 0
-        BlankCount = 1
-        ElecFlag = False
+        SectionNo = 1
+        SectionFound = False
         Dim Values() As String, NewRecord As Boolean
         ErrorLine = 0
         ErrorStr = ""
@@ -946,18 +937,18 @@ Err_:
                         Else
                             ELMech = "M"
                         End If
-                        ElecFlag = True
+                        SectionFound = True
                         Values = GetRecords(RecString, BreakNumber)
                         ReDim Preserve strArray(ArrayCount)
                         If UBound(Values) > 0 Then
                             ' The "|" prefix is what GetComponentOutlines uses to recognise the
                             ' start of a component.
-                            strArray(ArrayCount) = "|" & ELMech & BlankCount & " " & Values(1)
+                            strArray(ArrayCount) = "|" & ELMech & SectionNo & " " & Values(1)
                         Else
-                            strArray(ArrayCount) = "|" & ELMech & BlankCount
+                            strArray(ArrayCount) = "|" & ELMech & SectionNo
                         End If
                         ArrayCount = ArrayCount + 1
-                        BlankCount = BlankCount + 1
+                        SectionNo = SectionNo + 1
                         RecString = freader.ReadLine
                         LineCount = LineCount + 1
                         Do
@@ -997,9 +988,9 @@ Err_:
         End If
 
         'Return the number of Components
-        If ElecFlag Then
-            ' BlankCount starts at 1, so this is the number of sections found.
-            GetLibraryFootPrints = BlankCount - 1
+        If SectionFound Then
+            ' SectionNo starts at 1, so this is the number of sections found.
+            GetLibraryFootPrints = SectionNo - 1
         Else
             GetLibraryFootPrints = 0
         End If
