@@ -88,15 +88,15 @@ Err_Exit:
 
         On Error GoTo Err_Exit
 
-        Dim nNoInstances = GetNoComponents()
+        Dim nNoComponents = GetNoComponents()
 
-        If InstanceNo < nNoInstances Then
+        If InstanceNo < nNoComponents Then
 
-            For I = InstanceNo To nNoInstances - 2
+            For I = InstanceNo To nNoComponents - 2
                 cIDFObject.Components(I) = cIDFObject.Components(I + 1)
             Next I
 
-            ReDim Preserve cIDFObject.Components(nNoInstances - 2)
+            ReDim Preserve cIDFObject.Components(nNoComponents - 2)
             cIDFObject.nComponents -= 1
 
             Return True
@@ -350,7 +350,6 @@ Err_Exit:
         '
         Dim NoInstances As Integer
         Dim I As Integer
-        Dim UDTFeatureID As String = ""
 
         On Error GoTo Err_Exit
 
@@ -386,7 +385,7 @@ Err_Exit:
                     Case clsIDFOutline.OutlineType.otPLACE_OUTLINE
                         Return "PO" & I
                     Case Else
-                        Return UDTFeatureID
+                        Return ""
                 End Select
             End If
         Next I
@@ -467,7 +466,7 @@ Err_Exit:
         NoCpts = Me.GetNoCptInstances
 
         For I = 0 To NoCpts - 1
-            If CType(cIDFObject.ComponentInstances(I).FilterStatus, Byte) = StatusIn Then Matched += 1
+            If cIDFObject.ComponentInstances(I).FilterStatus = StatusIn Then Matched += 1
         Next I
 
         Return Matched
