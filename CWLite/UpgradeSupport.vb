@@ -6,5 +6,5 @@ Module UpgradeSupport
 	''' <summary>
 	''' Single shared instance; every caller reads and changes the same object.
 	''' </summary>
-	Friend cwIDFUDTclsIDFUDT_definst As New clsIDFUDT()
+	Friend IDFReader As New clsIDFUDT()
 End Module

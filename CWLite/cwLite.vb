@@ -141,7 +141,7 @@ ImportError:
         Dim ErrorStr As String = ""
         Dim Tokens(1) As String
 
-        ReadBoard = cwIDFUDTclsIDFUDT_definst.IDFFiletoUDT(BoardFileNameIn, LibraryFileIn, HeightIn, ErrorCode, ErrorLine, ErrorStr)
+        ReadBoard = IDFReader.IDFFiletoUDT(BoardFileNameIn, LibraryFileIn, HeightIn, ErrorCode, ErrorLine, ErrorStr)
 
         Select Case ErrorCode
             Case cw5IDFUDT.clsIDFUDT.ErrorReturnCodes.ercNOBOARDFILE, cw5IDFUDT.clsIDFUDT.ErrorReturnCodes.ercBADBOARDFORMAT, cw5IDFUDT.clsIDFUDT.ErrorReturnCodes.ercBADBOARDLINE, cw5IDFUDT.clsIDFUDT.ErrorReturnCodes.ercBADLIBRARYLINE

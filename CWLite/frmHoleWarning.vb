@@ -8,7 +8,7 @@ Public Class frmHoleWarning
     Dim WebAddress As String
     Public nItems As Integer
 
-    Private Sub frmWarning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHoleWarning_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With PictureBox1
             ' Makes the white background of the image show the form colour.
             Dim bmp As Bitmap = .Image
@@ -22,7 +22,6 @@ Public Class frmHoleWarning
         Dim strLine As String
         Dim ArrayTemp(0 To 0) As String
         Dim nAddressLoc As Integer
-        Dim NewFont As Font = CType(Control.DefaultFont.Clone(), Font)
         Try
 
             ' Initialize the web address:
@@ -81,7 +80,7 @@ Public Class frmHoleWarning
         Return ButtonReturn
     End Function
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblWarning.LinkClicked
+    Private Sub llblWarning_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblWarning.LinkClicked
         Try
             Call VisitLink()
         Catch Exception As System.Exception

@@ -27,7 +27,6 @@ Public Class frmPremium
         Dim WarningText As String
         Dim BoldStrings(0) As String
         Dim WebAddressStart As Integer
-        Dim DefaultFont As Font = DirectCast(Control.DefaultFont.Clone, Font)
 
         Try
             With LangObj
@@ -67,7 +66,7 @@ Public Class frmPremium
         Return HasCancelled
     End Function
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblWebAddress.LinkClicked
+    Private Sub lblWebAddress_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblWebAddress.LinkClicked
         Try
             VisitLink()
         Catch ex As Exception
@@ -83,12 +82,12 @@ Public Class frmPremium
         System.Diagnostics.Process.Start("http://www.solidworks.com")
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
+    Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
         HasCancelled = False
         Me.Close()
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNo.Click
+    Private Sub btnNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNo.Click
         ' Escape reaches this through CancelButton; the title-bar close box fires no click and
         ' leaves HasCancelled False.
         HasCancelled = True

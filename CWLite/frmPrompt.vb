@@ -15,12 +15,6 @@ Public Class frmPrompt
     ''' </summary>
     Private Const MetNumbers As String = "0123456789.,"
 
-    Private Enum IDFUnits
-
-        iuMM = 1
-        iuTHOU = 2
-
-    End Enum
     Public Declare Function SetParent Lib "user32" (ByVal hWndChild As Integer, ByVal hWndNewParent As Integer) As Long
 
     Private DefaultUnits As Byte
@@ -34,15 +28,15 @@ Public Class frmPrompt
         SetItemString(cboBoardUnits, 3, "INCH")
 
         ' Only iuMM (1) selects MM. Any other value, including an unset 0, selects THOU.
-        Select Case UCase(CStr(DefaultUnits))
-            Case CStr(IDFUnits.iuMM)
+        Select Case DefaultUnits
+            Case cw5UDTDEF.clsUDTDEF.IDFUnits.iuMM
                 cboBoardUnits.SelectedIndex = 0
             Case Else
                 cboBoardUnits.SelectedIndex = 1
         End Select
 
         BoardThickness = 0
-        txtBoardThickness.Text = CStr(0)
+        txtBoardThickness.Text = "0"
 
     End Sub
 
@@ -55,10 +49,6 @@ Public Class frmPrompt
     Public Function SetLanguage(ByVal LanguageIn As String) As Boolean
 
         On Error GoTo ExitSL
-
-        Dim FontObj As System.Drawing.Font
-        FontObj = CType(New System.Drawing.Font("Arial", 10).Clone, System.Drawing.Font)
-
 
         LangObj.CurrentLanguage = LanguageIn
         AppName = LangObj.RetLangStr(1)
@@ -133,8 +123,8 @@ FCOSWErr:
     Private Sub txtBoardThickness_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtBoardThickness.KeyPress
         Dim KeyAscii As Short = CShort(Asc(eventArgs.KeyChar))
 
-        ' Backspace (8) passes so entries can still be edited.
-        If KeyAscii <> 8 Then
+        ' Backspace passes so entries can still be edited.
+        If KeyAscii <> Keys.Back Then
 
             If InStr(MetNumbers, Chr(KeyAscii)) = 0 Then
 

@@ -26,7 +26,6 @@ Public Class frmWarning
         Dim Token(0) As String
         Dim WarningText As String
         Dim WebAddressStart As Integer
-        Dim DefaultFont As Font = DirectCast(Control.DefaultFont.Clone(), Font)
 
         Try
             WebAddress = "www.solidworks.com"
@@ -76,7 +75,7 @@ Public Class frmWarning
         Return HasCancelled
     End Function
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblWarning.LinkClicked
+    Private Sub llblWarning_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblWarning.LinkClicked
         ' Errors from starting the browser are discarded so the dialog stays open.
         Try
             VisitLink()
